@@ -1,0 +1,103 @@
+namespace SCROLLLib
+{
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public sealed class _DScrollEvents_SinkHelper : _DScrollEvents
+    {
+        /// <summary>
+        /// Holds the cookie returned when the sink is advised to the connection point; zero means
+        /// it is not connected.
+        /// </summary>
+        public int m_dwCookie;
+
+        internal _DScrollEvents_SinkHelper()
+        {
+            this.m_dwCookie = 0;
+        }
+    }
+
+    internal sealed class _DScrollEvents_EventProvider : _DScrollEvents_Event, IDisposable
+    {
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+
+        private void Init()
+        {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint ppCP = null;
+            // The byte array is the event interface's IID in Guid byte order; the first three
+            // fields are little-endian, so the bytes do not read in the same order as the text
+            // form of a GUID.
+            Guid g = new Guid(new byte[] { 
+                150, 0xf6, 0x5c, 0xc1, 0x6b, 0x5e, 0xd6, 0x11, 0xac, 0xcb, 0, 0x30, 5, 5, 140, 
+                0xde
+             });
+            // FindConnectionPoint fails through a COM exception if the container does not expose
+            // this event interface, so Init leaves the provider without a connection point.
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out ppCP);
+            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) ppCP;
+            this.m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
+
+        public _DScrollEvents_EventProvider(object container)
+        {
+            // The cast throws InvalidCastException unless the control object implements
+            // IConnectionPointContainer.
+            this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) container;
+        }
+
+        public void Dispose()
+        {
+            GC.SuppressFinalize(this);
+        }
+    }
+
+
+    [ComImport, Guid("C15CF6F7-5E6B-11D6-ACCB-003005058CDE"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces(typeof(_DScrollEvents)), TypeLibType((short) 0x22)]
+    public class ScrollClass : _DScroll, Scroll, _DScrollEvents_Event
+    {
+        /// <summary>
+        /// PreserveSig with void returns means a failing HRESULT from the control is not raised as
+        /// an exception.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0xb)]
+        public virtual extern void AddText([MarshalAs(UnmanagedType.BStr)] string text);
+        /// <summary>
+        /// DispId -552 is the standard about-box dispatch id for ActiveX controls.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-552)]
+        public virtual extern void AboutBox();
+        /// <summary>
+        /// The flag is passed as an int rather than a bool, matching the control's dispatch
+        /// signature.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0xc)]
+        public virtual extern void SetCyclic(int cyclic);
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(9)]
+        public virtual extern void Start();
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(10)]
+        public virtual extern void Stop();
+    }
+
+    /// <summary>
+    /// InterfaceType 2 makes this a dispatch-only interface, so calls go through IDispatch by
+    /// DispId.
+    /// </summary>
+    [ComImport, TypeLibType((short) 0x1010), Guid("C15CF695-5E6B-11D6-ACCB-003005058CDE"), InterfaceType((short) 2)]
+    public interface _DScroll
+    {
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0xb)]
+        void AddText([MarshalAs(UnmanagedType.BStr)] string text);
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-552)]
+        void AboutBox();
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0xc)]
+        void SetCyclic(int cyclic);
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(9)]
+        void Start();
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(10)]
+        void Stop();
+    }
+}
