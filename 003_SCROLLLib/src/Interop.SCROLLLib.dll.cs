@@ -59,6 +59,22 @@ namespace SCROLLLib
     [ComImport, Guid("C15CF6F7-5E6B-11D6-ACCB-003005058CDE"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces(typeof(_DScrollEvents)), TypeLibType((short) 0x22)]
     public class ScrollClass : _DScroll, Scroll, _DScrollEvents_Event
     {
+        [DispId(1)]
+        public virtual extern string ScrollText { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] set; }
+        [DispId(2)]
+        public virtual extern int TextColor { [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] set; }
+        [DispId(3)]
+        public virtual extern string FontName { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] set; }
+        [DispId(4)]
+        public virtual extern int Speed { [MethodImpl(MethodImplOptions.InternalCall), DispId(4)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(4)] set; }
+        [DispId(5)]
+        public virtual extern int FontSize { [MethodImpl(MethodImplOptions.InternalCall), DispId(5)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(5)] set; }
+        [DispId(6)]
+        public virtual extern int UpdateFrequency { [MethodImpl(MethodImplOptions.InternalCall), DispId(6)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(6)] set; }
+        [DispId(7)]
+        public virtual extern bool CenterText { [MethodImpl(MethodImplOptions.InternalCall), DispId(7)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(7)] set; }
+        [DispId(8)]
+        public virtual extern int BackgroundColor { [MethodImpl(MethodImplOptions.InternalCall), DispId(8)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(8)] set; }
         /// <summary>
         /// PreserveSig with void returns means a failing HRESULT from the control is not raised as
         /// an exception.
@@ -89,6 +105,22 @@ namespace SCROLLLib
     [ComImport, TypeLibType((short) 0x1010), Guid("C15CF695-5E6B-11D6-ACCB-003005058CDE"), InterfaceType((short) 2)]
     public interface _DScroll
     {
+        [DispId(1)]
+        string ScrollText { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] set; }
+        [DispId(2)]
+        int TextColor { [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] set; }
+        [DispId(3)]
+        string FontName { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] set; }
+        [DispId(4)]
+        int Speed { [MethodImpl(MethodImplOptions.InternalCall), DispId(4)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(4)] set; }
+        [DispId(5)]
+        int FontSize { [MethodImpl(MethodImplOptions.InternalCall), DispId(5)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(5)] set; }
+        [DispId(6)]
+        int UpdateFrequency { [MethodImpl(MethodImplOptions.InternalCall), DispId(6)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(6)] set; }
+        [DispId(7)]
+        bool CenterText { [MethodImpl(MethodImplOptions.InternalCall), DispId(7)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(7)] set; }
+        [DispId(8)]
+        int BackgroundColor { [MethodImpl(MethodImplOptions.InternalCall), DispId(8)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(8)] set; }
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0xb)]
         void AddText([MarshalAs(UnmanagedType.BStr)] string text);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-552)]
@@ -99,5 +131,32 @@ namespace SCROLLLib
         void Start();
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(10)]
         void Stop();
+    }
+
+    /// <summary>
+    /// The control's event interface. It declares no events, so a sink implements it with no
+    /// methods.
+    /// </summary>
+    [ComImport, Guid("C15CF696-5E6B-11D6-ACCB-003005058CDE"), InterfaceType((short) 2), TypeLibType((short) 0x1000)]
+    public interface _DScrollEvents
+    {
+    }
+
+    /// <summary>
+    /// The managed event interface of _DScrollEvents; the runtime hands it to
+    /// _DScrollEvents_EventProvider.
+    /// </summary>
+    [ComEventInterface(typeof(_DScrollEvents), typeof(_DScrollEvents_EventProvider)), TypeLibType((short) 0x10), ComVisible(false)]
+    public interface _DScrollEvents_Event
+    {
+    }
+
+    /// <summary>
+    /// The coclass interface: it shares the IID of the default interface _DScroll, and new on it
+    /// creates ScrollClass.
+    /// </summary>
+    [ComImport, Guid("C15CF695-5E6B-11D6-ACCB-003005058CDE"), CoClass(typeof(ScrollClass))]
+    public interface Scroll : _DScroll, _DScrollEvents_Event
+    {
     }
 }
