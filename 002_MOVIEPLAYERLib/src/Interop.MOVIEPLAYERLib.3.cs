@@ -108,4 +108,28 @@ namespace MOVIEPLAYERLib {
         [DispId(9)]
         void FullScreenKeyDown(short iChar, short iFlags);
     }
+
+    /// <summary>
+    /// The managed events of _DMoviePlayerEvents. The runtime hands adding and removing a handler
+    /// to _DMoviePlayerEvents_EventProvider, which connects a sink to the control.
+    /// </summary>
+    [ComEventInterface(typeof(_DMoviePlayerEvents), typeof(_DMoviePlayerEvents_EventProvider))]
+    [TypeLibType((short)16)]
+    [System.Runtime.InteropServices.ComVisible(false)]
+    public interface _DMoviePlayerEvents_Event {
+        event _DMoviePlayerEvents_OnCompletedEventHandler OnCompleted;
+        event _DMoviePlayerEvents_ClickEventHandler Click;
+        event _DMoviePlayerEvents_DblClickEventHandler DblClick;
+        event _DMoviePlayerEvents_MouseMoveEventHandler MouseMove;
+        event _DMoviePlayerEvents_MouseDownEventHandler MouseDown;
+        event _DMoviePlayerEvents_MouseUpEventHandler MouseUp;
+        event _DMoviePlayerEvents_OnPlayingEventHandler OnPlaying;
+        event _DMoviePlayerEvents_MouseEnterEventHandler MouseEnter;
+        event _DMoviePlayerEvents_MouseLeaveEventHandler MouseLeave;
+        event _DMoviePlayerEvents_OnStreamingBufferedEventHandler OnStreamingBuffered;
+        event _DMoviePlayerEvents_OnStreamingErrorMsgEventHandler OnStreamingErrorMsg;
+        event _DMoviePlayerEvents_OnStreamingStatusEventHandler OnStreamingStatus;
+        event _DMoviePlayerEvents_FullScreenKeyUpEventHandler FullScreenKeyUp;
+        event _DMoviePlayerEvents_FullScreenKeyDownEventHandler FullScreenKeyDown;
+    }
 }

@@ -174,4 +174,140 @@ namespace MOVIEPLAYERLib {
             m_FullScreenKeyDownDelegate = null;
         }
     }
+
+    /// <summary>
+    /// Joins the managed events to the control's connection point. Each added handler gets a sink
+    /// helper of its own, advised on the connection point for _DMoviePlayerEvents; removing the
+    /// handler unadvises that sink with the cookie it was given.
+    /// </summary>
+    internal sealed class _DMoviePlayerEvents_EventProvider : _DMoviePlayerEvents_Event, IDisposable {
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+
+        private void Init() {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint ppCP = null;
+            Guid g = typeof(_DMoviePlayerEvents).GUID;
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out ppCP);
+            this.m_ConnectionPoint = ppCP;
+            this.m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
+
+        public _DMoviePlayerEvents_EventProvider(object container) {
+            this.m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) container;
+        }
+
+        private void Advise(Action<_DMoviePlayerEvents_SinkHelper> setDelegate) {
+            lock (this) {
+                if (m_ConnectionPoint == null) {
+                    Init();
+                }
+                _DMoviePlayerEvents_SinkHelper sink = new _DMoviePlayerEvents_SinkHelper();
+                setDelegate(sink);
+                int cookie;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                m_aEventSinkHelpers.Add(sink);
+            }
+        }
+
+        /// <summary>
+        /// Unadvises the first sink whose delegate for this event equals the handler; once no sink
+        /// is left, the connection point is let go and found again on the next add.
+        /// </summary>
+        private void Unadvise(Func<_DMoviePlayerEvents_SinkHelper, Delegate> getDelegate, Delegate handler) {
+            lock (this) {
+                if (m_aEventSinkHelpers == null) {
+                    return;
+                }
+                for (int i = 0; i < m_aEventSinkHelpers.Count; i++) {
+                    _DMoviePlayerEvents_SinkHelper sink = (_DMoviePlayerEvents_SinkHelper) m_aEventSinkHelpers[i];
+                    Delegate current = getDelegate(sink);
+                    if (current != null && current.Equals(handler)) {
+                        m_aEventSinkHelpers.RemoveAt(i);
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if (m_aEventSinkHelpers.Count == 0) {
+                            m_ConnectionPoint = null;
+                            m_aEventSinkHelpers = null;
+                        }
+                        break;
+                    }
+                }
+            }
+        }
+        
+        public event _DMoviePlayerEvents_OnCompletedEventHandler OnCompleted {
+            add { Advise(sink => sink.m_OnCompletedDelegate = value); }
+            remove { Unadvise(sink => sink.m_OnCompletedDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_ClickEventHandler Click {
+            add { Advise(sink => sink.m_ClickDelegate = value); }
+            remove { Unadvise(sink => sink.m_ClickDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_DblClickEventHandler DblClick {
+            add { Advise(sink => sink.m_DblClickDelegate = value); }
+            remove { Unadvise(sink => sink.m_DblClickDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_MouseMoveEventHandler MouseMove {
+            add { Advise(sink => sink.m_MouseMoveDelegate = value); }
+            remove { Unadvise(sink => sink.m_MouseMoveDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_MouseDownEventHandler MouseDown {
+            add { Advise(sink => sink.m_MouseDownDelegate = value); }
+            remove { Unadvise(sink => sink.m_MouseDownDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_MouseUpEventHandler MouseUp {
+            add { Advise(sink => sink.m_MouseUpDelegate = value); }
+            remove { Unadvise(sink => sink.m_MouseUpDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_OnPlayingEventHandler OnPlaying {
+            add { Advise(sink => sink.m_OnPlayingDelegate = value); }
+            remove { Unadvise(sink => sink.m_OnPlayingDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_MouseEnterEventHandler MouseEnter {
+            add { Advise(sink => sink.m_MouseEnterDelegate = value); }
+            remove { Unadvise(sink => sink.m_MouseEnterDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_MouseLeaveEventHandler MouseLeave {
+            add { Advise(sink => sink.m_MouseLeaveDelegate = value); }
+            remove { Unadvise(sink => sink.m_MouseLeaveDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_OnStreamingBufferedEventHandler OnStreamingBuffered {
+            add { Advise(sink => sink.m_OnStreamingBufferedDelegate = value); }
+            remove { Unadvise(sink => sink.m_OnStreamingBufferedDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_OnStreamingErrorMsgEventHandler OnStreamingErrorMsg {
+            add { Advise(sink => sink.m_OnStreamingErrorMsgDelegate = value); }
+            remove { Unadvise(sink => sink.m_OnStreamingErrorMsgDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_OnStreamingStatusEventHandler OnStreamingStatus {
+            add { Advise(sink => sink.m_OnStreamingStatusDelegate = value); }
+            remove { Unadvise(sink => sink.m_OnStreamingStatusDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_FullScreenKeyUpEventHandler FullScreenKeyUp {
+            add { Advise(sink => sink.m_FullScreenKeyUpDelegate = value); }
+            remove { Unadvise(sink => sink.m_FullScreenKeyUpDelegate, value); }
+        }
+        
+        public event _DMoviePlayerEvents_FullScreenKeyDownEventHandler FullScreenKeyDown {
+            add { Advise(sink => sink.m_FullScreenKeyDownDelegate = value); }
+            remove { Unadvise(sink => sink.m_FullScreenKeyDownDelegate, value); }
+        }
+
+        public void Dispose() {
+            GC.SuppressFinalize(this);
+        }
+    }
 }

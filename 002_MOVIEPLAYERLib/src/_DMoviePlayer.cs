@@ -12,6 +12,147 @@ namespace MOVIEPLAYERLib {
     [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FHidden)]
     public interface _DMoviePlayer {
         
+        [DispId(1)]
+        double Duration { get; set; }
+        
+        [DispId(2)]
+        int SoundVolume { get; set; }
+        
+        [DispId(3)]
+        bool AspectRatio { get; set; }
+        
+        [DispId(4)]
+        string FileName { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
+        [DispId(5)]
+        int VideoHeight { get; set; }
+        
+        [DispId(6)]
+        int VideoWidth { get; set; }
+        
+        [DispId(7)]
+        double FrameRate { get; set; }
+        
+        [DispId(8)]
+        double PlaybackRate { get; set; }
+        
+        [DispId(9)]
+        bool ShowCustomCursor { get; set; }
+        
+        [DispId(10)]
+        string CursorFileName { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
+        [DispId(11)]
+        int AudioBalance { get; set; }
+        
+        [DispId(12)]
+        short ScrollTextPage { get; set; }
+        
+        [DispId(13)]
+        bool UsePitchTempo { get; set; }
+        
+        [DispId(14)]
+        bool IsEOFfirstframe { get; set; }
+        
+        [DispId(15)]
+        bool UseVideoColor { get; set; }
+        
+        [DispId(16)]
+        short AudioRenderer { get; set; }
+        
+        [DispId(17)]
+        double StartTime { get; set; }
+        
+        [DispId(18)]
+        double EndTime { get; set; }
+        
+        [DispId(19)]
+        short ClearFullScreenKey { get; set; }
+        
+        [DispId(20)]
+        short ClearFullScreenMouseButton { get; set; }
+        
+        [DispId(21)]
+        short ClearFullScreenType { get; set; }
+        
+        [DispId(22)]
+        bool UseMsWMVParser { get; set; }
+        
+        [DispId(23)]
+        MYDECODERFILTERTYPE DecoderFilterType { get; set; }
+        
+        [DispId(24)]
+        bool UseDecoderFilter { get; set; }
+        
+        [DispId(25)]
+        int AudioBitrate { get; set; }
+        
+        [DispId(26)]
+        int VideoBitrate { get; set; }
+        
+        [DispId(27)]
+        int AudioSampleRate { get; set; }
+        
+        [DispId(28)]
+        short AudioChannels { get; set; }
+        
+        [DispId(29)]
+        short VideoStreamCount { get; set; }
+        
+        [DispId(30)]
+        short AudioStreamCount { get; set; }
+        
+        [DispId(31)]
+        string MediaContainerName { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
+        [DispId(32)]
+        string VideoStreamFormat { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
+        [DispId(33)]
+        string AudioStreamFormat { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
+        [DispId(34)]
+        bool UseVMR9 { get; set; }
+        
+        [DispId(35)]
+        short ExternalRenderer { get; set; }
+        
+        [DispId(36)]
+        bool UseExternalPlayoutCard { get; set; }
+        
+        [DispId(37)]
+        bool UseFlashOverlay { get; set; }
+        
+        [DispId(38)]
+        bool UseVolumeBoost { get; set; }
+        
+        [DispId(39)]
+        double VolumeGain { get; set; }
+        
+        [DispId(40)]
+        bool VolumeAutoGain { get; set; }
+        
+        [DispId(41)]
+        bool VolumeNormalize { get; set; }
+        
+        [DispId(42)]
+        bool VolumeVoiceControl { get; set; }
+        
+        [DispId(43)]
+        bool VolumeExpandStereo { get; set; }
+        
+        [DispId(44)]
+        bool VolumeNormalizeMatrix { get; set; }
+        
+        [DispId(45)]
+        short VolumeAudioChannel { get; set; }
+        
+        [DispId(0x7b)]
+        bool UseEVR { get; set; }
+        
+        [DispId(46)]
+        string LicenseKey { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
         [DispId(47)]
         void Play();
         
@@ -310,5 +451,21 @@ namespace MOVIEPLAYERLib {
         
         [DispId(153)]
         void DecoderClearWhiteList();
+    }
+    
+    /// <summary>
+    /// The coclass interface: it carries the IID of the default interface _DMoviePlayer, and new on
+    /// it creates MoviePlayerClass.
+    /// </summary>
+    [ComImport]
+    [GuidAttribute("4764E363-C107-4D2E-AEFD-50F8F8122375")]
+    [CoClass(typeof(MoviePlayerClass))]
+    public interface MoviePlayer : _DMoviePlayer, _DMoviePlayerEvents_Event {
+    }
+    
+    /// <summary>
+    /// The type of DecoderFilterType; the values are the control's own and none is named here.
+    /// </summary>
+    public enum MYDECODERFILTERTYPE {
     }
 }
