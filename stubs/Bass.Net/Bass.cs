@@ -49,7 +49,7 @@ namespace Un4seen.Bass
     {
         private const double LevelWindowSeconds = 0.02;
 
-        private static readonly Dictionary<int, Stream> streams = new Dictionary<int, Stream>();
+        private static readonly Dictionary<int, WavStream> streams = new Dictionary<int, WavStream>();
         private static int lastHandle;
 
         public static bool BASS_Init(int device, int freq, BASSInit flags, IntPtr win)
@@ -63,12 +63,12 @@ namespace Un4seen.Bass
         /// </summary>
         public static int BASS_StreamCreateFile(string file, long offset, long length, BASSFlag flags)
         {
-            Stream stream;
+            WavStream stream;
             try
             {
                 byte[] bytes = File.ReadAllBytes(file);
                 long count = length == 0 ? bytes.Length - offset : length;
-                stream = Stream.FromWav(new BinaryReader(new MemoryStream(bytes, (int)offset, (int)count)));
+                stream = WavStream.FromWav(new BinaryReader(new MemoryStream(bytes, (int)offset, (int)count)));
             }
             catch (Exception e) when (e is IOException || e is UnauthorizedAccessException || e is ArgumentException)
             {
@@ -93,7 +93,7 @@ namespace Un4seen.Bass
         {
             lock (streams)
             {
-                Stream stream;
+                WavStream stream;
                 if (!streams.TryGetValue(handle, out stream))
                 {
                     return false;
@@ -113,7 +113,7 @@ namespace Un4seen.Bass
         /// </summary>
         public static int BASS_ChannelGetLevel(int handle)
         {
-            Stream stream;
+            WavStream stream;
             lock (streams)
             {
                 if (!streams.TryGetValue(handle, out stream) || !stream.Clock.IsRunning)
@@ -136,7 +136,7 @@ namespace Un4seen.Bass
             return (right << 16) | left;
         }
 
-        private sealed class Stream
+        private sealed class WavStream
         {
             public int Channels;
             public int SampleRate;
@@ -152,7 +152,7 @@ namespace Un4seen.Bass
             /// Walks the RIFF chunks for "fmt " and "data"; null unless the format is 16-bit PCM
             /// with one or two channels.
             /// </summary>
-            public static Stream FromWav(BinaryReader reader)
+            public static WavStream FromWav(BinaryReader reader)
             {
                 string riff = Tag(reader);
                 reader.ReadInt32();
@@ -160,7 +160,7 @@ namespace Un4seen.Bass
                 {
                     return null;
                 }
-                Stream stream = new Stream();
+                WavStream stream = new WavStream();
                 short format = 0, bits = 0;
                 while (reader.BaseStream.Position + 8 <= reader.BaseStream.Length)
                 {
