@@ -89,7 +89,8 @@ Public Class LRMeterWindow
     End Sub
 
     ''' <summary>
-    ''' Closes the window from any thread and waits for its UI thread to end.
+    ''' Closes the window from any thread, which ends its UI thread; called from another thread, it
+    ''' waits for that end.
     ''' </summary>
     Public Sub Close()
         If form.InvokeRequired Then
