@@ -8,6 +8,7 @@ Friend Class HostForm
     Friend Sub SetProxy(ByVal proxy As PropertyProxy)
         Me.proxy = proxy
         LRMeter.SetProxy(proxy)
+        Size = proxy.Size
         AddHandler proxy.PropertyChanged, AddressOf PropertyChanged
     End Sub
 

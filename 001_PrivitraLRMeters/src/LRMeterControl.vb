@@ -55,8 +55,8 @@ Friend Class LRMeterControl
 
         ' The proxy event fires only on later changes, so current values are copied once here.
         ' MeterEnabled comes last so the timer starts with the stream and interval already set.
-        BackColor = proxy.BackColor
-        ForeColor = proxy.ForeColor
+        ProxyPropertyChanged(proxy, New PropertyChangedEventArgs(NameOf(BackColor)))
+        ProxyPropertyChanged(proxy, New PropertyChangedEventArgs(NameOf(ForeColor)))
         Font = proxy.Font
         BassStream = proxy.BassStream
         RefreshInterval = proxy.RefreshInterval
@@ -137,6 +137,8 @@ Friend Class LRMeterControl
             ' to 32768. For example, 16384 on a 187 px panel gives 93 px, because Int rounds 93.5
             ' down.
             Level = Un4seen.Bass.Bass.BASS_ChannelGetLevel(BassStreamValue)
+            ' -1 means the stream is not playing, or has ended, so the bars read it as silence.
+            If Level = -1 Then Level = 0
             lblLeftMeter.Width = Int((Un4seen.Bass.Utils.LowWord32(Level) / 32768) * panelLeftMeter.Width)
             lblRightMeter.Width = Int((Un4seen.Bass.Utils.HighWord32(Level) / 32768) * panelRightMeter.Width)
         End If

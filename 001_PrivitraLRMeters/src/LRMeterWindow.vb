@@ -110,17 +110,14 @@ Public Class LRMeterWindow
         form = New HostForm()
         ' What was not set takes the designer's values; the proxy's own RefreshInterval of 0 would
         ' make the timer throw. BassStream 0 and MeterEnabled False are the designer's values too.
-        If Not setBeforeShow.Contains(PropertyProxy.PROPERTY_BACKCOLOR) Then proxy.BackColor = form.LRMeter.BackColor
-        If Not setBeforeShow.Contains(PropertyProxy.PROPERTY_FORECOLOR) Then proxy.ForeColor = form.LRMeter.ForeColor
+        ' The meter draws the proxy's BackColor as the bars' text and its ForeColor as their fill,
+        ' so the colours default to the window's background and the designer's bar fill.
+        If Not setBeforeShow.Contains(PropertyProxy.PROPERTY_BACKCOLOR) Then proxy.BackColor = form.BackColor
+        If Not setBeforeShow.Contains(PropertyProxy.PROPERTY_FORECOLOR) Then proxy.ForeColor = form.LRMeter.lblLeftMeter.BackColor
         If Not setBeforeShow.Contains(PropertyProxy.PROPERTY_FONT) Then proxy.Font = form.LRMeter.Font
         If Not setBeforeShow.Contains(PropertyProxy.PROPERTY_REFRESHINTERVAL) Then proxy.RefreshInterval = form.LRMeter.RefreshInterval
         If Not setBeforeShow.Contains(PropertyProxy.PROPERTY_SIZE) Then proxy.Size = form.Size
         form.SetProxy(proxy)
-        ' SetProxy copies neither the bars' colours nor the window's size, so those set before Show
-        ' are set again for the proxy's listeners to apply.
-        If setBeforeShow.Contains(PropertyProxy.PROPERTY_BACKCOLOR) Then proxy.BackColor = proxy.BackColor
-        If setBeforeShow.Contains(PropertyProxy.PROPERTY_FORECOLOR) Then proxy.ForeColor = proxy.ForeColor
-        If setBeforeShow.Contains(PropertyProxy.PROPERTY_SIZE) Then proxy.Size = proxy.Size
         form.Location = location
         AddHandler form.Shown, Sub() shown.Set()
         Application.Run(form)

@@ -7,7 +7,7 @@ Public Class LRMeterWindowTests
     <Fact>
     Public Sub BarsTakeTheSharesOfTheLeftAndRightLevels()
         Dim window As New LRMeterWindow()
-        window.BassStream = PlayWav(16384, 8192)
+        window.BassStream = PlayWav(16384, 8192, 10)
         window.MeterEnabled = True
         window.Show(Point.Empty)
         Try
@@ -20,7 +20,7 @@ Public Class LRMeterWindowTests
     End Sub
 
     <Fact>
-    Public Sub NoStreamAndMeterOffLeaveBothBarsEmpty()
+    Public Sub NoStreamEndedStreamAndMeterOffLeaveBothBarsEmpty()
         Dim window As New LRMeterWindow()
         window.MeterEnabled = True
         window.Show(Point.Empty)
@@ -28,7 +28,12 @@ Public Class LRMeterWindowTests
             WaitFor(Function(f) f.LRMeter.lblLeftMeter.Width = 0 AndAlso f.LRMeter.lblRightMeter.Width = 0)
             Assert.Equal({0, 0}, BarWidths())
 
-            window.BassStream = PlayWav(16384, 16384)
+            window.BassStream = PlayWav(16384, 16384, 1)
+            WaitFor(Function(f) f.LRMeter.lblLeftMeter.Width > 0)
+            WaitFor(Function(f) f.LRMeter.lblLeftMeter.Width = 0 AndAlso f.LRMeter.lblRightMeter.Width = 0)
+            Assert.Equal({0, 0}, BarWidths())
+
+            window.BassStream = PlayWav(16384, 16384, 10)
             WaitFor(Function(f) f.LRMeter.lblLeftMeter.Width > 0)
             window.MeterEnabled = False
             Assert.Equal({0, 0}, BarWidths())
@@ -38,22 +43,25 @@ Public Class LRMeterWindowTests
     End Sub
 
     <Fact>
-    Public Sub ColoursAndSizeSetFromAnotherThreadReachTheWindow()
+    Public Sub ColoursAndSizeSetBeforeShowOrFromAnotherThreadReachTheWindow()
         Dim window As New LRMeterWindow()
+        window.BackColor = Color.Red
+        window.ForeColor = Color.Lime
+        window.Size = New Size(300, 50)
         window.Show(Point.Empty)
         Try
+            Assert.Equal({Color.Red, Color.Red, Color.Lime, Color.Lime}, BarColours())
+            Assert.Equal(New Size(300, 50), OnWindow(Function(f) f.Size))
+
             Dim setter As New Thread(Sub()
-                                         window.BackColor = Color.Red
-                                         window.ForeColor = Color.Lime
-                                         window.Size = New Size(300, 50)
+                                         window.BackColor = Color.Blue
+                                         window.ForeColor = Color.Yellow
+                                         window.Size = New Size(320, 40)
                                      End Sub)
             setter.Start()
             setter.Join()
-            Dim colours = OnWindow(Function(f) New Color() {
-                f.LRMeter.lblLeftMeter.ForeColor, f.LRMeter.lblRightMeter.ForeColor,
-                f.LRMeter.lblLeftMeter.BackColor, f.LRMeter.lblRightMeter.BackColor})
-            Assert.Equal({Color.Red, Color.Red, Color.Lime, Color.Lime}, colours)
-            Assert.Equal(New Size(300, 50), OnWindow(Function(f) f.Size))
+            Assert.Equal({Color.Blue, Color.Blue, Color.Yellow, Color.Yellow}, BarColours())
+            Assert.Equal(New Size(320, 40), OnWindow(Function(f) f.Size))
         Finally
             window.Close()
         End Try
@@ -76,10 +84,12 @@ Public Class LRMeterWindowTests
     End Sub
 
     ''' <summary>
-    ''' Writes a 10 s stereo 16-bit WAV whose samples alternate in sign at the two levels, and plays it.
+    ''' Writes a stereo 16-bit WAV of the given length whose samples alternate in sign at the two
+    ''' levels, and plays it.
     ''' </summary>
-    Private Shared Function PlayWav(ByVal left As Short, ByVal right As Short) As Integer
-        Const Rate As Integer = 8000, Frames As Integer = Rate * 10
+    Private Shared Function PlayWav(ByVal left As Short, ByVal right As Short, ByVal seconds As Integer) As Integer
+        Const Rate As Integer = 8000
+        Dim Frames As Integer = Rate * seconds
         Dim path = IO.Path.GetTempFileName()
         Using writer As New BinaryWriter(File.Create(path))
             writer.Write("RIFF".ToCharArray())
@@ -110,6 +120,12 @@ Public Class LRMeterWindowTests
     Private Shared Function OnWindow(Of T)(ByVal read As Func(Of HostForm, T)) As T
         Dim form = Application.OpenForms.OfType(Of HostForm)().Single()
         Return CType(form.Invoke(read, form), T)
+    End Function
+
+    Private Shared Function BarColours() As Color()
+        Return OnWindow(Function(f) New Color() {
+            f.LRMeter.lblLeftMeter.ForeColor, f.LRMeter.lblRightMeter.ForeColor,
+            f.LRMeter.lblLeftMeter.BackColor, f.LRMeter.lblRightMeter.BackColor})
     End Function
 
     Private Shared Function BarWidths() As Integer()
