@@ -45,7 +45,7 @@ namespace MOVIEPLAYERLib {
     [ComImport()]
     [Guid("18AA3404-79CB-4333-82CE-A9815E8115DB")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _DMoviePlayerEvents {
         /// <summary>
         /// PreserveSig keeps the raw signature with no HRESULT translation, and InternalCall means
@@ -114,7 +114,7 @@ namespace MOVIEPLAYERLib {
     /// to _DMoviePlayerEvents_EventProvider, which connects a sink to the control.
     /// </summary>
     [ComEventInterface(typeof(_DMoviePlayerEvents), typeof(_DMoviePlayerEvents_EventProvider))]
-    [TypeLibType((short)16)]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     [System.Runtime.InteropServices.ComVisible(false)]
     public interface _DMoviePlayerEvents_Event {
         event _DMoviePlayerEvents_OnCompletedEventHandler OnCompleted;

@@ -56,7 +56,7 @@ namespace SCROLLLib
     }
 
 
-    [ComImport, Guid("C15CF6F7-5E6B-11D6-ACCB-003005058CDE"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces(typeof(_DScrollEvents)), TypeLibType((short) 0x22)]
+    [ComImport, Guid("C15CF6F7-5E6B-11D6-ACCB-003005058CDE"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces(typeof(_DScrollEvents)), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
     public class ScrollClass : _DScroll, Scroll, _DScrollEvents_Event
     {
         [DispId(1)]
@@ -99,10 +99,10 @@ namespace SCROLLLib
     }
 
     /// <summary>
-    /// InterfaceType 2 makes this a dispatch-only interface, so calls go through IDispatch by
+    /// InterfaceIsIDispatch makes this a dispatch-only interface, so calls go through IDispatch by
     /// DispId.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1010), Guid("C15CF695-5E6B-11D6-ACCB-003005058CDE"), InterfaceType((short) 2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FHidden), Guid("C15CF695-5E6B-11D6-ACCB-003005058CDE"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DScroll
     {
         [DispId(1)]
@@ -137,7 +137,7 @@ namespace SCROLLLib
     /// The control's event interface. It declares no events, so a sink implements it with no
     /// methods.
     /// </summary>
-    [ComImport, Guid("C15CF696-5E6B-11D6-ACCB-003005058CDE"), InterfaceType((short) 2), TypeLibType((short) 0x1000)]
+    [ComImport, Guid("C15CF696-5E6B-11D6-ACCB-003005058CDE"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _DScrollEvents
     {
     }
@@ -146,7 +146,7 @@ namespace SCROLLLib
     /// The managed event interface of _DScrollEvents; the runtime hands it to
     /// _DScrollEvents_EventProvider.
     /// </summary>
-    [ComEventInterface(typeof(_DScrollEvents), typeof(_DScrollEvents_EventProvider)), TypeLibType((short) 0x10), ComVisible(false)]
+    [ComEventInterface(typeof(_DScrollEvents), typeof(_DScrollEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface _DScrollEvents_Event
     {
     }
