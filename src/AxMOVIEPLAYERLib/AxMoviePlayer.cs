@@ -61,7 +61,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("Duration", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).Duration;
+                return ocx.Duration;
             }
             // Writing while the control is not loaded throws the same way, tagged PropertySet. The
             // value is not stored for later.
@@ -71,7 +71,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("Duration", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).Duration = value;
+                ocx.Duration = value;
             }
         }
 
@@ -85,7 +85,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("SoundVolume", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).SoundVolume;
+                return ocx.SoundVolume;
             }
             set
             {
@@ -93,7 +93,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("SoundVolume", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).SoundVolume = value;
+                ocx.SoundVolume = value;
             }
         }
 
@@ -107,7 +107,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AspectRatio", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).AspectRatio;
+                return ocx.AspectRatio;
             }
             set
             {
@@ -115,7 +115,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AspectRatio", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).AspectRatio = value;
+                ocx.AspectRatio = value;
             }
         }
 
@@ -133,7 +133,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("FileName", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).FileName;
+                return ocx.FileName;
             }
             set
             {
@@ -142,7 +142,7 @@ namespace AxMOVIEPLAYERLib
                     throw new AxHost.InvalidActiveXStateException("FileName", ActiveXInvokeKind.PropertySet);
                 }
 
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).FileName = value;
+                ocx.FileName = value;
             }
         }
 
@@ -156,7 +156,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoHeight", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoHeight;
+                return ocx.VideoHeight;
             }
             set
             {
@@ -164,7 +164,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoHeight", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoHeight = value;
+                ocx.VideoHeight = value;
             }
         }
 
@@ -178,7 +178,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoWidth", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoWidth;
+                return ocx.VideoWidth;
             }
             set
             {
@@ -186,7 +186,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoWidth", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoWidth = value;
+                ocx.VideoWidth = value;
             }
         }
 
@@ -200,7 +200,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("FrameRate", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).FrameRate;
+                return ocx.FrameRate;
             }
             set
             {
@@ -208,7 +208,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("FrameRate", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).FrameRate = value;
+                ocx.FrameRate = value;
             }
         }
 
@@ -222,7 +222,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("PlaybackRate", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).PlaybackRate;
+                return ocx.PlaybackRate;
             }
             set
             {
@@ -230,7 +230,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("PlaybackRate", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).PlaybackRate = value;
+                ocx.PlaybackRate = value;
             }
         }
 
@@ -244,7 +244,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ShowCustomCursor", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).ShowCustomCursor;
+                return ocx.ShowCustomCursor;
             }
             set
             {
@@ -252,7 +252,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ShowCustomCursor", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).ShowCustomCursor = value;
+                ocx.ShowCustomCursor = value;
             }
         }
 
@@ -266,7 +266,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("CursorFileName", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).CursorFileName;
+                return ocx.CursorFileName;
             }
             set
             {
@@ -274,7 +274,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("CursorFileName", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).CursorFileName = value;
+                ocx.CursorFileName = value;
             }
         }
 
@@ -288,7 +288,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioBalance", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioBalance;
+                return ocx.AudioBalance;
             }
             set
             {
@@ -296,7 +296,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioBalance", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioBalance = value;
+                ocx.AudioBalance = value;
             }
         }
 
@@ -310,7 +310,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ScrollTextPage", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).ScrollTextPage;
+                return ocx.ScrollTextPage;
             }
             set
             {
@@ -318,7 +318,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ScrollTextPage", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).ScrollTextPage = value;
+                ocx.ScrollTextPage = value;
             }
         }
 
@@ -332,7 +332,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UsePitchTempo", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UsePitchTempo;
+                return ocx.UsePitchTempo;
             }
             set
             {
@@ -340,7 +340,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UsePitchTempo", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UsePitchTempo = value;
+                ocx.UsePitchTempo = value;
             }
         }
 
@@ -354,7 +354,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("IsEOFfirstframe", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).IsEOFfirstframe;
+                return ocx.IsEOFfirstframe;
             }
             set
             {
@@ -362,7 +362,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("IsEOFfirstframe", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).IsEOFfirstframe = value;
+                ocx.IsEOFfirstframe = value;
             }
         }
 
@@ -376,7 +376,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseVideoColor", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseVideoColor;
+                return ocx.UseVideoColor;
             }
             set
             {
@@ -384,7 +384,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseVideoColor", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseVideoColor = value;
+                ocx.UseVideoColor = value;
             }
         }
 
@@ -398,7 +398,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioRenderer", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioRenderer;
+                return ocx.AudioRenderer;
             }
             set
             {
@@ -406,7 +406,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioRenderer", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioRenderer = value;
+                ocx.AudioRenderer = value;
             }
         }
 
@@ -420,7 +420,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("StartTime", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).StartTime;
+                return ocx.StartTime;
             }
             set
             {
@@ -428,7 +428,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("StartTime", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).StartTime = value;
+                ocx.StartTime = value;
             }
         }
 
@@ -442,7 +442,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("EndTime", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).EndTime;
+                return ocx.EndTime;
             }
             set
             {
@@ -450,7 +450,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("EndTime", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).EndTime = value;
+                ocx.EndTime = value;
             }
         }
 
@@ -464,7 +464,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ClearFullScreenKey", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).ClearFullScreenKey;
+                return ocx.ClearFullScreenKey;
             }
             set
             {
@@ -472,7 +472,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ClearFullScreenKey", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).ClearFullScreenKey = value;
+                ocx.ClearFullScreenKey = value;
             }
         }
 
@@ -486,7 +486,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ClearFullScreenMouseButton", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).ClearFullScreenMouseButton;
+                return ocx.ClearFullScreenMouseButton;
             }
             set
             {
@@ -494,7 +494,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ClearFullScreenMouseButton", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).ClearFullScreenMouseButton = value;
+                ocx.ClearFullScreenMouseButton = value;
             }
         }
 
@@ -508,7 +508,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ClearFullScreenType", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).ClearFullScreenType;
+                return ocx.ClearFullScreenType;
             }
             set
             {
@@ -516,7 +516,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ClearFullScreenType", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).ClearFullScreenType = value;
+                ocx.ClearFullScreenType = value;
             }
         }
 
@@ -530,7 +530,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseMsWMVParser", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseMsWMVParser;
+                return ocx.UseMsWMVParser;
             }
             set
             {
@@ -538,7 +538,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseMsWMVParser", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseMsWMVParser = value;
+                ocx.UseMsWMVParser = value;
             }
         }
 
@@ -556,7 +556,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("DecoderFilterType", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).DecoderFilterType;
+                return ocx.DecoderFilterType;
             }
             set
             {
@@ -564,7 +564,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("DecoderFilterType", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).DecoderFilterType = value;
+                ocx.DecoderFilterType = value;
             }
         }
 
@@ -578,7 +578,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseDecoderFilter", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseDecoderFilter;
+                return ocx.UseDecoderFilter;
             }
             set
             {
@@ -586,7 +586,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseDecoderFilter", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseDecoderFilter = value;
+                ocx.UseDecoderFilter = value;
             }
         }
 
@@ -600,7 +600,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioBitrate", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioBitrate;
+                return ocx.AudioBitrate;
             }
             set
             {
@@ -608,7 +608,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioBitrate", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioBitrate = value;
+                ocx.AudioBitrate = value;
             }
         }
 
@@ -622,7 +622,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoBitrate", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoBitrate;
+                return ocx.VideoBitrate;
             }
             set
             {
@@ -630,7 +630,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoBitrate", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoBitrate = value;
+                ocx.VideoBitrate = value;
             }
         }
 
@@ -644,7 +644,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioSampleRate", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioSampleRate;
+                return ocx.AudioSampleRate;
             }
             set
             {
@@ -652,7 +652,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioSampleRate", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioSampleRate = value;
+                ocx.AudioSampleRate = value;
             }
         }
 
@@ -666,7 +666,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioChannels", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioChannels;
+                return ocx.AudioChannels;
             }
             set
             {
@@ -674,7 +674,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioChannels", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioChannels = value;
+                ocx.AudioChannels = value;
             }
         }
 
@@ -688,7 +688,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoStreamCount", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoStreamCount;
+                return ocx.VideoStreamCount;
             }
             set
             {
@@ -696,7 +696,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoStreamCount", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoStreamCount = value;
+                ocx.VideoStreamCount = value;
             }
         }
 
@@ -710,7 +710,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioStreamCount", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioStreamCount;
+                return ocx.AudioStreamCount;
             }
             set
             {
@@ -718,7 +718,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioStreamCount", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioStreamCount = value;
+                ocx.AudioStreamCount = value;
             }
         }
 
@@ -732,7 +732,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("MediaContainerName", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).MediaContainerName;
+                return ocx.MediaContainerName;
             }
             set
             {
@@ -740,7 +740,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("MediaContainerName", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).MediaContainerName = value;
+                ocx.MediaContainerName = value;
             }
         }
 
@@ -754,7 +754,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoStreamFormat", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoStreamFormat;
+                return ocx.VideoStreamFormat;
             }
             set
             {
@@ -762,7 +762,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VideoStreamFormat", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VideoStreamFormat = value;
+                ocx.VideoStreamFormat = value;
             }
         }
 
@@ -776,7 +776,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioStreamFormat", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioStreamFormat;
+                return ocx.AudioStreamFormat;
             }
             set
             {
@@ -784,7 +784,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("AudioStreamFormat", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioStreamFormat = value;
+                ocx.AudioStreamFormat = value;
             }
         }
 
@@ -798,7 +798,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseVMR9", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseVMR9;
+                return ocx.UseVMR9;
             }
             set
             {
@@ -806,7 +806,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseVMR9", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseVMR9 = value;
+                ocx.UseVMR9 = value;
             }
         }
 
@@ -820,7 +820,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ExternalRenderer", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).ExternalRenderer;
+                return ocx.ExternalRenderer;
             }
             set
             {
@@ -828,7 +828,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("ExternalRenderer", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).ExternalRenderer = value;
+                ocx.ExternalRenderer = value;
             }
         }
 
@@ -842,7 +842,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseExternalPlayoutCard", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseExternalPlayoutCard;
+                return ocx.UseExternalPlayoutCard;
             }
             set
             {
@@ -850,7 +850,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseExternalPlayoutCard", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseExternalPlayoutCard = value;
+                ocx.UseExternalPlayoutCard = value;
             }
         }
 
@@ -864,7 +864,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseFlashOverlay", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseFlashOverlay;
+                return ocx.UseFlashOverlay;
             }
             set
             {
@@ -872,7 +872,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseFlashOverlay", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseFlashOverlay = value;
+                ocx.UseFlashOverlay = value;
             }
         }
 
@@ -886,7 +886,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseVolumeBoost", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseVolumeBoost;
+                return ocx.UseVolumeBoost;
             }
             set
             {
@@ -894,7 +894,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseVolumeBoost", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseVolumeBoost = value;
+                ocx.UseVolumeBoost = value;
             }
         }
 
@@ -908,7 +908,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeGain", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeGain;
+                return ocx.VolumeGain;
             }
             set
             {
@@ -916,7 +916,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeGain", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeGain = value;
+                ocx.VolumeGain = value;
             }
         }
 
@@ -930,7 +930,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeAutoGain", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeAutoGain;
+                return ocx.VolumeAutoGain;
             }
             set
             {
@@ -938,7 +938,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeAutoGain", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeAutoGain = value;
+                ocx.VolumeAutoGain = value;
             }
         }
 
@@ -952,7 +952,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeNormalize", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeNormalize;
+                return ocx.VolumeNormalize;
             }
             set
             {
@@ -960,7 +960,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeNormalize", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeNormalize = value;
+                ocx.VolumeNormalize = value;
             }
         }
 
@@ -974,7 +974,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeVoiceControl", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeVoiceControl;
+                return ocx.VolumeVoiceControl;
             }
             set
             {
@@ -982,7 +982,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeVoiceControl", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeVoiceControl = value;
+                ocx.VolumeVoiceControl = value;
             }
         }
 
@@ -996,7 +996,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeExpandStereo", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeExpandStereo;
+                return ocx.VolumeExpandStereo;
             }
             set
             {
@@ -1004,7 +1004,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeExpandStereo", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeExpandStereo = value;
+                ocx.VolumeExpandStereo = value;
             }
         }
 
@@ -1018,7 +1018,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeNormalizeMatrix", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeNormalizeMatrix;
+                return ocx.VolumeNormalizeMatrix;
             }
             set
             {
@@ -1026,7 +1026,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeNormalizeMatrix", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeNormalizeMatrix = value;
+                ocx.VolumeNormalizeMatrix = value;
             }
         }
 
@@ -1040,7 +1040,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeAudioChannel", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeAudioChannel;
+                return ocx.VolumeAudioChannel;
             }
             set
             {
@@ -1048,7 +1048,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("VolumeAudioChannel", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).VolumeAudioChannel = value;
+                ocx.VolumeAudioChannel = value;
             }
         }
 
@@ -1068,7 +1068,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseEVR", ActiveXInvokeKind.PropertyGet);
                 }
-                return ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseEVR;
+                return ocx.UseEVR;
             }
             set
             {
@@ -1076,7 +1076,7 @@ namespace AxMOVIEPLAYERLib
                 {
                     throw new AxHost.InvalidActiveXStateException("UseEVR", ActiveXInvokeKind.PropertySet);
                 }
-                ((MOVIEPLAYERLib._DMoviePlayer)ocx).UseEVR = value;
+                ocx.UseEVR = value;
             }
         }
 
@@ -1144,7 +1144,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("DecoderClearWhiteList", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).DecoderClearWhiteList();
+            ocx.DecoderClearWhiteList();
         }
 
         public virtual void Play()
@@ -1153,7 +1153,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("Play", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).Play();
+            ocx.Play();
         }
 
         public virtual void Stop()
@@ -1162,7 +1162,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("Stop", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).Stop();
+            ocx.Stop();
         }
 
         public virtual void Pause()
@@ -1171,7 +1171,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("Pause", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).Pause();
+            ocx.Pause();
         }
 
         /// <summary>
@@ -1184,7 +1184,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetPos", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetPos(iPos);
+            ocx.SetPos(iPos);
         }
 
         /// <summary>
@@ -1197,22 +1197,16 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SnapShot", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).SnapShot(strFileName);
-            return returnValue;
+            return ocx.SnapShot(strFileName);
         }
 
-        /// <summary>
-        /// The explicit double cast matches the interop return type. It is kept so a change to that
-        /// interop signature still compiles to a double.
-        /// </summary>
         public virtual double GetPos()
         {
             if (ocx == null)
             {
                 throw new AxHost.InvalidActiveXStateException("GetPos", ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = (double)((MOVIEPLAYERLib._DMoviePlayer)ocx).GetPos();
-            return returnValue;
+            return ocx.GetPos();
         }
 
         /// <summary>
@@ -1225,7 +1219,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetPosByMilliSec", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetPosByMilliSec(iPos);
+            ocx.SetPosByMilliSec(iPos);
         }
 
         public virtual double GetPosByMilliSec()
@@ -1234,8 +1228,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetPosByMilliSec", ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = (double)((MOVIEPLAYERLib._DMoviePlayer)ocx).GetPosByMilliSec();
-            return returnValue;
+            return ocx.GetPosByMilliSec();
         }
 
         /// <summary>
@@ -1247,7 +1240,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ResizeControl", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).ResizeControl(iwidth, iheight);
+            ocx.ResizeControl(iwidth, iheight);
         }
 
         /// <summary>
@@ -1259,8 +1252,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StepFrame", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).StepFrame(iFrame);
-            return returnValue;
+            return ocx.StepFrame(iFrame);
         }
 
         /// <summary>
@@ -1273,7 +1265,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("DrawImage", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).DrawImage(iXPos, iYPos, iStyle, strImageFile, clrTransparentColor, iAlphaValue, iSpeed);
+            ocx.DrawImage(iXPos, iYPos, iStyle, strImageFile, clrTransparentColor, iAlphaValue, iSpeed);
         }
 
         /// <summary>
@@ -1286,8 +1278,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SnapShot2HBITMAP", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).SnapShot2HBITMAP();
-            return returnValue;
+            return ocx.SnapShot2HBITMAP();
         }
 
         /// <summary>
@@ -1302,8 +1293,7 @@ namespace AxMOVIEPLAYERLib
             }
             // The picture is converted immediately rather than returned, so the stdole type stays
             // inside this wrapper.
-            stdole.StdPicture returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).SnapShot2Picture();
-            return AxHost.GetPictureFromIPicture(returnValue);
+            return AxHost.GetPictureFromIPicture(ocx.SnapShot2Picture());
         }
 
         /// <summary>
@@ -1316,7 +1306,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("DrawText", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).DrawText(iXPos, iYPos, iStyle, strText, iFontSize, strFontName, bFontBold, bFontItalic, bFontUnderline, clrTextColor, clrBackgroundColor, clrTransparentColor, iAlphaValue, iSpeed, iFormat);
+            ocx.DrawText(iXPos, iYPos, iStyle, strText, iFontSize, strFontName, bFontBold, bFontItalic, bFontUnderline, clrTextColor, clrBackgroundColor, clrTransparentColor, iAlphaValue, iSpeed, iFormat);
         }
 
         public virtual void ShowBitmapOnDrawText(string strImageFile, int iXPos, int iYPos)
@@ -1325,7 +1315,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ShowBitmapOnDrawText", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).ShowBitmapOnDrawText(strImageFile, iXPos, iYPos);
+            ocx.ShowBitmapOnDrawText(strImageFile, iXPos, iYPos);
         }
 
         /// <summary>
@@ -1340,8 +1330,7 @@ namespace AxMOVIEPLAYERLib
             }
             // The conversion runs only after the loaded check, so passing an image while the
             // control is not loaded throws the state exception first.
-            stdole.StdPicture parg1 = (stdole.StdPicture)AxHost.GetIPictureFromPicture(pic);
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).ReleasePictureBox(parg1);
+            ocx.ReleasePictureBox((stdole.StdPicture)AxHost.GetIPictureFromPicture(pic));
         }
 
         public virtual bool SetMPEG1AudioChannel(short iValue)
@@ -1350,8 +1339,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetMPEG1AudioChannel", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetMPEG1AudioChannel(iValue);
-            return returnValue;
+            return ocx.SetMPEG1AudioChannel(iValue);
         }
 
         public virtual bool ChangePitch(short iPitch)
@@ -1360,8 +1348,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChangePitch", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChangePitch(iPitch);
-            return returnValue;
+            return ocx.ChangePitch(iPitch);
         }
 
         public virtual bool ChangeTempo(short iTempo)
@@ -1370,8 +1357,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChangeTempo", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChangeTempo(iTempo);
-            return returnValue;
+            return ocx.ChangeTempo(iTempo);
         }
 
         public virtual bool SnapShot2ImageFile(string strImageFile, short iImageFormat)
@@ -1380,8 +1366,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SnapShot2ImageFile", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).SnapShot2ImageFile(strImageFile, iImageFormat);
-            return returnValue;
+            return ocx.SnapShot2ImageFile(strImageFile, iImageFormat);
         }
 
         /// <summary>
@@ -1394,8 +1379,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetLayerValue", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetLayerValue(iLayerNo, iVideoLeft, iVideoTop, iVideoRight, iVideoBottom, iAlphaValue);
-            return returnValue;
+            return ocx.SetLayerValue(iLayerNo, iVideoLeft, iVideoTop, iVideoRight, iVideoBottom, iAlphaValue);
         }
 
         /// <summary>
@@ -1408,8 +1392,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("AddLayer", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).AddLayer(strVideoFile, iVideoLeft, iVideoTop, iVideoRight, iVideoBottom, iAlphaValue, bHaveAudio);
-            return returnValue;
+            return ocx.AddLayer(strVideoFile, iVideoLeft, iVideoTop, iVideoRight, iVideoBottom, iAlphaValue, bHaveAudio);
         }
 
         /// <summary>
@@ -1421,7 +1404,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ClearLayers", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).ClearLayers();
+            ocx.ClearLayers();
         }
 
         public virtual bool ChangeContrast(short iValue)
@@ -1430,8 +1413,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChangeContrast", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChangeContrast(iValue);
-            return returnValue;
+            return ocx.ChangeContrast(iValue);
         }
 
         public virtual bool ChangeBrightness(short iValue)
@@ -1440,8 +1422,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChangeBrightness", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChangeBrightness(iValue);
-            return returnValue;
+            return ocx.ChangeBrightness(iValue);
         }
 
         public virtual bool ChangeInvertColor(bool bValue)
@@ -1450,8 +1431,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChangeInvertColor", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChangeInvertColor(bValue);
-            return returnValue;
+            return ocx.ChangeInvertColor(bValue);
         }
 
         public virtual bool ChangeSaturate(short iValue)
@@ -1460,8 +1440,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChangeSaturate", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChangeSaturate(iValue);
-            return returnValue;
+            return ocx.ChangeSaturate(iValue);
         }
 
         public virtual bool ChangeHue(short iR, short iG, short iB)
@@ -1470,8 +1449,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChangeHue", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChangeHue(iR, iG, iB);
-            return returnValue;
+            return ocx.ChangeHue(iR, iG, iB);
         }
 
         public virtual bool ChangeLightness(short iR, short iG, short iB)
@@ -1480,8 +1458,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChangeLightness", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChangeLightness(iR, iG, iB);
-            return returnValue;
+            return ocx.ChangeLightness(iR, iG, iB);
         }
 
         /// <summary>
@@ -1493,7 +1470,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("DrawImageFromByteArray", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).DrawImageFromByteArray(iXPos, iYPos, iStyle, pBuffer, clrTransparentColor, iAlphaValue, iSpeed);
+            ocx.DrawImageFromByteArray(iXPos, iYPos, iStyle, pBuffer, clrTransparentColor, iAlphaValue, iSpeed);
         }
 
         /// <summary>
@@ -1505,7 +1482,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ShowBitmapByteArrayOnDrawText", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).ShowBitmapByteArrayOnDrawText(pBuffer, iXPos, iYPos);
+            ocx.ShowBitmapByteArrayOnDrawText(pBuffer, iXPos, iYPos);
         }
 
         public virtual short GetAudioRendererCount()
@@ -1514,8 +1491,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetAudioRendererCount", ActiveXInvokeKind.MethodInvoke);
             }
-            short returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).GetAudioRendererCount();
-            return returnValue;
+            return ocx.GetAudioRendererCount();
         }
 
         /// <summary>
@@ -1527,8 +1503,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetAudioRendererName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).GetAudioRendererName(iIndex);
-            return returnValue;
+            return ocx.GetAudioRendererName(iIndex);
         }
 
         /// <summary>
@@ -1540,7 +1515,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetVideoWin2Owner", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetVideoWin2Owner(nOwnerWnd);
+            ocx.SetVideoWin2Owner(nOwnerWnd);
         }
 
         public virtual void SetVideoWin2PopUp(bool bValue)
@@ -1549,7 +1524,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetVideoWin2PopUp", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetVideoWin2PopUp(bValue);
+            ocx.SetVideoWin2PopUp(bValue);
         }
 
         public virtual void SetVideoWnd2Caption(string strCaption)
@@ -1558,7 +1533,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetVideoWnd2Caption", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetVideoWnd2Caption(strCaption);
+            ocx.SetVideoWnd2Caption(strCaption);
         }
 
         public virtual void SetVideoWnd2Pos(int iLeft, int iTop, int iwidth, int iheight)
@@ -1567,7 +1542,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetVideoWnd2Pos", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetVideoWnd2Pos(iLeft, iTop, iwidth, iheight);
+            ocx.SetVideoWnd2Pos(iLeft, iTop, iwidth, iheight);
         }
 
         public virtual void SetVideoWin2Style(short iStyle)
@@ -1576,7 +1551,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetVideoWin2Style", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetVideoWin2Style(iStyle);
+            ocx.SetVideoWin2Style(iStyle);
         }
 
         public virtual void SetVideoWin2AspectRatio(bool bEnable)
@@ -1585,7 +1560,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetVideoWin2AspectRatio", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetVideoWin2AspectRatio(bEnable);
+            ocx.SetVideoWin2AspectRatio(bEnable);
         }
 
         public virtual void SetVideoWin2Show(bool bShow)
@@ -1594,7 +1569,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("SetVideoWin2Show", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).SetVideoWin2Show(bShow);
+            ocx.SetVideoWin2Show(bShow);
         }
 
         /// <summary>
@@ -1607,8 +1582,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("LoadFromMemory", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).LoadFromMemory(ref pByteBuffer, iBufferLen, strFileType);
-            return returnValue;
+            return ocx.LoadFromMemory(ref pByteBuffer, iBufferLen, strFileType);
         }
 
         /// <summary>
@@ -1621,8 +1595,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("LoadFromByteArray", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).LoadFromByteArray(byteBuffer, iBufferLen, strFileType);
-            return returnValue;
+            return ocx.LoadFromByteArray(byteBuffer, iBufferLen, strFileType);
         }
 
         /// <summary>
@@ -1635,7 +1608,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ShowFullScreen", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).ShowFullScreen(bFlag);
+            ocx.ShowFullScreen(bFlag);
         }
 
         /// <summary>
@@ -1648,7 +1621,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("RegisterMsg", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).RegisterMsg();
+            ocx.RegisterMsg();
         }
 
         public virtual void UnRegisterMsg()
@@ -1657,7 +1630,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("UnRegisterMsg", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).UnRegisterMsg();
+            ocx.UnRegisterMsg();
         }
 
         public virtual bool IsFullScreen()
@@ -1666,8 +1639,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("IsFullScreen", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).IsFullScreen();
-            return returnValue;
+            return ocx.IsFullScreen();
         }
 
         /// <summary>
@@ -1679,7 +1651,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("AboutBox", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).AboutBox();
+            ocx.AboutBox();
         }
 
         public virtual short AudioTrackGetCount()
@@ -1688,8 +1660,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("AudioTrackGetCount", ActiveXInvokeKind.MethodInvoke);
             }
-            short returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioTrackGetCount();
-            return returnValue;
+            return ocx.AudioTrackGetCount();
         }
 
         /// <summary>
@@ -1702,8 +1673,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("AudioTrackGetName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioTrackGetName(iIndex);
-            return returnValue;
+            return ocx.AudioTrackGetName(iIndex);
         }
 
         public virtual bool AudioTrackSelectStream(short iStreamIndex)
@@ -1712,8 +1682,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("AudioTrackSelectStream", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).AudioTrackSelectStream(iStreamIndex);
-            return returnValue;
+            return ocx.AudioTrackSelectStream(iStreamIndex);
         }
 
         /// <summary>
@@ -1725,7 +1694,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StepFramePro", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).StepFramePro(bBackFrame);
+            ocx.StepFramePro(bBackFrame);
         }
 
         /// <summary>
@@ -1738,7 +1707,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("DecoderAdd2BlackList", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).DecoderAdd2BlackList(strDecoderName);
+            ocx.DecoderAdd2BlackList(strDecoderName);
         }
 
         public virtual short GetCurGraphFiltersCount()
@@ -1747,8 +1716,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetCurGraphFiltersCount", ActiveXInvokeKind.MethodInvoke);
             }
-            short returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).GetCurGraphFiltersCount();
-            return returnValue;
+            return ocx.GetCurGraphFiltersCount();
         }
 
         public virtual short GetThirdPartyDecoderCount()
@@ -1757,8 +1725,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetThirdPartyDecoderCount", ActiveXInvokeKind.MethodInvoke);
             }
-            short returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).GetThirdPartyDecoderCount();
-            return returnValue;
+            return ocx.GetThirdPartyDecoderCount();
         }
 
         /// <summary>
@@ -1770,8 +1737,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetCurGraphFilterName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).GetCurGraphFilterName(iIndex);
-            return returnValue;
+            return ocx.GetCurGraphFilterName(iIndex);
         }
 
         /// <summary>
@@ -1783,8 +1749,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("GetThirdPartyDecoderName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).GetThirdPartyDecoderName(iIndex);
-            return returnValue;
+            return ocx.GetThirdPartyDecoderName(iIndex);
         }
 
         /// <summary>
@@ -1797,8 +1762,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("FlashOverlayAdd", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).FlashOverlayAdd(strSWFFile, iXPos, iYPos, iwidth, iheight, iStartTime, iEndTime, iAlpha, clrKeyColor);
-            return returnValue;
+            return ocx.FlashOverlayAdd(strSWFFile, iXPos, iYPos, iwidth, iheight, iStartTime, iEndTime, iAlpha, clrKeyColor);
         }
 
         /// <summary>
@@ -1810,7 +1774,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("FlashOverlayClearAll", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).FlashOverlayClearAll();
+            ocx.FlashOverlayClearAll();
         }
 
         /// <summary>
@@ -1822,7 +1786,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("UnloadFile", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).UnloadFile();
+            ocx.UnloadFile();
         }
 
         public virtual short ExternalPlayOutGetRendererCount()
@@ -1831,8 +1795,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ExternalPlayOutGetRendererCount", ActiveXInvokeKind.MethodInvoke);
             }
-            short returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ExternalPlayOutGetRendererCount();
-            return returnValue;
+            return ocx.ExternalPlayOutGetRendererCount();
         }
 
         /// <summary>
@@ -1844,8 +1807,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ExternalPlayOutGetRendererName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ExternalPlayOutGetRendererName(iIndex);
-            return returnValue;
+            return ocx.ExternalPlayOutGetRendererName(iIndex);
         }
 
         /// <summary>
@@ -1857,8 +1819,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChapterOpenFile", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChapterOpenFile(strFileName);
-            return returnValue;
+            return ocx.ChapterOpenFile(strFileName);
         }
 
         public virtual short ChapterReadChapterCount()
@@ -1867,13 +1828,12 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChapterReadChapterCount", ActiveXInvokeKind.MethodInvoke);
             }
-            short returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChapterReadChapterCount();
-            return returnValue;
+            return ocx.ChapterReadChapterCount();
         }
 
         /// <summary>
         /// The index should lie below ChapterReadChapterCount, and a chapter file must be open
-        /// through ChapterOpenFile. The explicit cast keeps the result a double.
+        /// through ChapterOpenFile.
         /// </summary>
         public virtual double ChapterReadChapterTime(short index)
         {
@@ -1881,8 +1841,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChapterReadChapterTime", ActiveXInvokeKind.MethodInvoke);
             }
-            double returnValue = (double)((MOVIEPLAYERLib._DMoviePlayer)ocx).ChapterReadChapterTime(index);
-            return returnValue;
+            return ocx.ChapterReadChapterTime(index);
         }
 
         public virtual string ChapterReadChapterName(short index)
@@ -1891,8 +1850,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChapterReadChapterName", ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChapterReadChapterName(index);
-            return returnValue;
+            return ocx.ChapterReadChapterName(index);
         }
 
         public virtual void ChapterCloseFile()
@@ -1901,7 +1859,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("ChapterCloseFile", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).ChapterCloseFile();
+            ocx.ChapterCloseFile();
         }
 
         /// <summary>
@@ -1914,8 +1872,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StreamingLoadFromURL", ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).StreamingLoadFromURL(strURL);
-            return returnValue;
+            return ocx.StreamingLoadFromURL(strURL);
         }
 
         public virtual void StreamingPlay()
@@ -1924,7 +1881,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StreamingPlay", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).StreamingPlay();
+            ocx.StreamingPlay();
         }
 
         public virtual void StreamingStop()
@@ -1933,7 +1890,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StreamingStop", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).StreamingStop();
+            ocx.StreamingStop();
         }
 
         public virtual void StreamingPause()
@@ -1942,7 +1899,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StreamingPause", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).StreamingPause();
+            ocx.StreamingPause();
         }
 
         /// <summary>
@@ -1955,7 +1912,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StreamingAutoPlayAfterBuffered", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).StreamingAutoPlayAfterBuffered(iBufferSize);
+            ocx.StreamingAutoPlayAfterBuffered(iBufferSize);
         }
 
         /// <summary>
@@ -1967,8 +1924,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StreamingGetDownloadedSize", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).StreamingGetDownloadedSize();
-            return returnValue;
+            return ocx.StreamingGetDownloadedSize();
         }
 
         public virtual int StreamingGetFileSize()
@@ -1977,8 +1933,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StreamingGetFileSize", ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ((MOVIEPLAYERLib._DMoviePlayer)ocx).StreamingGetFileSize();
-            return returnValue;
+            return ocx.StreamingGetFileSize();
         }
 
         public virtual void StreamingSetPos(double iPos)
@@ -1987,7 +1942,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("StreamingSetPos", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).StreamingSetPos(iPos);
+            ocx.StreamingSetPos(iPos);
         }
 
         public virtual void DecoderAdd2WhiteList(string strDecoderName)
@@ -1996,7 +1951,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("DecoderAdd2WhiteList", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).DecoderAdd2WhiteList(strDecoderName);
+            ocx.DecoderAdd2WhiteList(strDecoderName);
         }
 
         /// <summary>
@@ -2008,7 +1963,7 @@ namespace AxMOVIEPLAYERLib
             {
                 throw new AxHost.InvalidActiveXStateException("DecoderClearBlackList", ActiveXInvokeKind.MethodInvoke);
             }
-            ((MOVIEPLAYERLib._DMoviePlayer)ocx).DecoderClearBlackList();
+            ocx.DecoderClearBlackList();
         }
 
 
@@ -2064,7 +2019,7 @@ namespace AxMOVIEPLAYERLib
             try
             {
                 // The cast to _DMoviePlayer must succeed for anything below to work. Every member
-                // casts ocx to this same interface again, so it has to stay the interface the
+                // calls the control through this interface, so it has to stay the interface the
                 // control really implements.
                 ocx = (MOVIEPLAYERLib._DMoviePlayer)GetOcx();
             }

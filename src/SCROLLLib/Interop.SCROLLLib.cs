@@ -38,7 +38,7 @@ namespace SCROLLLib
             // FindConnectionPoint fails through a COM exception if the container does not expose
             // this event interface, so Init leaves the provider without a connection point.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out ppCP);
-            this.m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
